@@ -416,7 +416,7 @@ Public Class FrmEncrypt
             RTBOutput.Clear()
             Dim DataBeforeEncryption As String = txtText.Text
             'Actual data encryption takes place here.
-            Dim EncryptedDataStack As String = Mask(Encrypt(DataBeforeEncryption))
+            Dim EncryptedDataStack As String = Mask(TALTAREN_Crypt.Encrypt(DataBeforeEncryption))
             RTBOutput.Text = EncryptedDataStack
             My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
         End If

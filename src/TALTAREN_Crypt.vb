@@ -228,4 +228,12 @@ Module TALTAREN_Crypt
         TokenKeys = TotalKey
         Return True
     End Function
+    Function Dec_To_Bin(Number As Integer) As Integer
+        'The binary digits of the number, read as a decimal number (97 -> 1100001)
+        Return CInt(Convert.ToString(Number, 2))
+    End Function
+    Function Bin_To_Dec(Binary As Integer) As Integer
+        'Reads the decimal digits as binary digits (1100001 -> 97)
+        Return Convert.ToInt32(CStr(Binary), 2)
+    End Function
 End Module
