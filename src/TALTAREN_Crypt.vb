@@ -135,6 +135,7 @@ Module TALTAREN_Crypt
         Dim _Array(Cipher.Length) As String
         Dim _len As Integer = 0
         Dim pos As Integer = 0, _char As String
+        InvalidKey = False
         'Separate (Modulo mark) encrypted unicode character numbers from cipher 
         'text and remove #
         For Each ci As Char In Cipher
@@ -148,7 +149,7 @@ Module TALTAREN_Crypt
         'Obtains the Key for the decryption process   
         Dim _Key As Double = 0.1 * _len
         Dim ll = _len
-        Dim Ascii(_len) As Char, _Number As Integer, _CharT As Char
+        Dim Ascii(_len - 1) As Char, _Number As Integer, _CharT As Char
 
         'Decryption Loop
         For I = 0 To _len - 1
