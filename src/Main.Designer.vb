@@ -25,6 +25,12 @@ Partial Class Main
         Me.LblBanner = New System.Windows.Forms.Label()
         Me.btnEncrypt = New System.Windows.Forms.Button()
         Me.btnDecrypt = New System.Windows.Forms.Button()
+        Me.GB_File = New System.Windows.Forms.GroupBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtKey = New System.Windows.Forms.TextBox()
+        Me.btnEncryptFile = New System.Windows.Forms.Button()
+        Me.btnDecryptFile = New System.Windows.Forms.Button()
+        Me.GB_File.SuspendLayout()
         Me.SuspendLayout()
         '
         'LblBanner
@@ -55,11 +61,60 @@ Partial Class Main
         Me.btnDecrypt.Text = "&Decrypt text..."
         Me.btnDecrypt.UseVisualStyleBackColor = True
         '
+        'GB_File
+        '
+        Me.GB_File.Controls.Add(Me.Label1)
+        Me.GB_File.Controls.Add(Me.txtKey)
+        Me.GB_File.Controls.Add(Me.btnEncryptFile)
+        Me.GB_File.Controls.Add(Me.btnDecryptFile)
+        Me.GB_File.Location = New System.Drawing.Point(16, 85)
+        Me.GB_File.Name = "GB_File"
+        Me.GB_File.Size = New System.Drawing.Size(290, 85)
+        Me.GB_File.TabIndex = 3
+        Me.GB_File.TabStop = False
+        Me.GB_File.Text = "Encrypt or decrypt a whole file:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(6, 22)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(28, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Key:"
+        '
+        'txtKey
+        '
+        Me.txtKey.Location = New System.Drawing.Point(40, 19)
+        Me.txtKey.Name = "txtKey"
+        Me.txtKey.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
+        Me.txtKey.Size = New System.Drawing.Size(244, 20)
+        Me.txtKey.TabIndex = 1
+        '
+        'btnEncryptFile
+        '
+        Me.btnEncryptFile.Location = New System.Drawing.Point(40, 50)
+        Me.btnEncryptFile.Name = "btnEncryptFile"
+        Me.btnEncryptFile.Size = New System.Drawing.Size(119, 23)
+        Me.btnEncryptFile.TabIndex = 2
+        Me.btnEncryptFile.Text = "Encrypt a &file..."
+        Me.btnEncryptFile.UseVisualStyleBackColor = True
+        '
+        'btnDecryptFile
+        '
+        Me.btnDecryptFile.Location = New System.Drawing.Point(165, 50)
+        Me.btnDecryptFile.Name = "btnDecryptFile"
+        Me.btnDecryptFile.Size = New System.Drawing.Size(119, 23)
+        Me.btnDecryptFile.TabIndex = 3
+        Me.btnDecryptFile.Text = "Decrypt a f&ile..."
+        Me.btnDecryptFile.UseVisualStyleBackColor = True
+        '
         'Main
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(322, 90)
+        Me.ClientSize = New System.Drawing.Size(322, 182)
+        Me.Controls.Add(Me.GB_File)
         Me.Controls.Add(Me.btnDecrypt)
         Me.Controls.Add(Me.btnEncrypt)
         Me.Controls.Add(Me.LblBanner)
@@ -68,6 +123,8 @@ Partial Class Main
         Me.Name = "Main"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "TALTAREN Crypt"
+        Me.GB_File.ResumeLayout(False)
+        Me.GB_File.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -75,4 +132,9 @@ Partial Class Main
     Friend WithEvents LblBanner As System.Windows.Forms.Label
     Friend WithEvents btnEncrypt As System.Windows.Forms.Button
     Friend WithEvents btnDecrypt As System.Windows.Forms.Button
+    Friend WithEvents GB_File As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtKey As System.Windows.Forms.TextBox
+    Friend WithEvents btnEncryptFile As System.Windows.Forms.Button
+    Friend WithEvents btnDecryptFile As System.Windows.Forms.Button
 End Class

@@ -5,24 +5,23 @@ Module TALTAREN_ENCRYPT_DECRYPT
     Public Function DecryptCTESemelI(ByVal cipher As Byte(), ByVal Password As String, ByVal Salt As String, ByVal HashAl As String, ByVal PasswordIterations As Integer, ByVal InitialVector As String, ByVal Keysize As Integer) As Byte()
         Dim PasswordDeriveBytes As Security.Cryptography.PasswordDeriveBytes
         Dim plainText As Byte() = New Byte() {Nothing}
-        Try
-            Dim SaltValueBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(Salt)
-            Dim InitialVectorBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(InitialVector)
-            Dim C As Byte() = cipher
-            PasswordDeriveBytes = New Security.Cryptography.PasswordDeriveBytes(Password, SaltValueBytes, HashAl, PasswordIterations)
-            Dim KeyBytes As Byte() = PasswordDeriveBytes.GetBytes(CInt(Keysize / 8))
-            Dim SymmetricKey As System.Security.Cryptography.RijndaelManaged = New System.Security.Cryptography.RijndaelManaged
-            With SymmetricKey
-                .Mode = Security.Cryptography.CipherMode.CBC
-            End With
-            plainText = New Byte(C.Length) {}
-            Dim memoryStream As System.IO.MemoryStream = New System.IO.MemoryStream(C)
-            Dim decryptor As Security.Cryptography.ICryptoTransform = New Security.Cryptography.RijndaelManaged().CreateDecryptor(KeyBytes, InitialVectorBytes)
-            Dim cryptoStream As System.Security.Cryptography.CryptoStream = New System.Security.Cryptography.CryptoStream(memoryStream, decryptor, System.Security.Cryptography.CryptoStreamMode.Read)
-            Dim decryptedByteCount As Integer = cryptoStream.Read(plainText, 0, plainText.Length - 1)
-            memoryStream.Close()
-            cryptoStream.Close()
-        Catch : End Try
+        Dim SaltValueBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(Salt)
+        Dim InitialVectorBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(InitialVector)
+        Dim C As Byte() = cipher
+        PasswordDeriveBytes = New Security.Cryptography.PasswordDeriveBytes(Password, SaltValueBytes, HashAl, PasswordIterations)
+        Dim KeyBytes As Byte() = PasswordDeriveBytes.GetBytes(CInt(Keysize / 8))
+        Dim SymmetricKey As System.Security.Cryptography.RijndaelManaged = New System.Security.Cryptography.RijndaelManaged
+        With SymmetricKey
+            .Mode = Security.Cryptography.CipherMode.CBC
+        End With
+        plainText = New Byte(C.Length) {}
+        Dim memoryStream As System.IO.MemoryStream = New System.IO.MemoryStream(C)
+        Dim decryptor As Security.Cryptography.ICryptoTransform = New Security.Cryptography.RijndaelManaged().CreateDecryptor(KeyBytes, InitialVectorBytes)
+        Dim cryptoStream As System.Security.Cryptography.CryptoStream = New System.Security.Cryptography.CryptoStream(memoryStream, decryptor, System.Security.Cryptography.CryptoStreamMode.Read)
+        Dim decryptedByteCount As Integer = cryptoStream.Read(plainText, 0, plainText.Length - 1)
+        ReDim Preserve plainText(decryptedByteCount - 1)
+        memoryStream.Close()
+        cryptoStream.Close()
         Return plainText
     End Function
 
@@ -64,7 +63,7 @@ Module TALTAREN_ENCRYPT_DECRYPT
             Stream.Read(Ln, Itr, Stream.BaseStream.Length)
             Stream.Close()
 
-            IO.File.WriteAllBytes(file, EncryptCTESemelI(Ln, System.Text.Encoding.Default.GetString(key), Salt, "SHA1", 2, System.Text.Encoding.Unicode.GetString(key).Substring(0, 8), 256))
+            IO.File.WriteAllBytes(file, EncryptCTESemelI(Ln, System.Text.Encoding.Default.GetString(key), Salt, "SHA1", 2, System.Text.Encoding.Unicode.GetString(key).Substring(0, 16), 256))
         End Using
     End Sub
 
@@ -74,8 +73,10 @@ Module TALTAREN_ENCRYPT_DECRYPT
             ReDim ENC(Stream.BaseStream.Length - 1)
             Stream.Read(ENC, 0, Stream.BaseStream.Length)
             Stream.Close()
-            Dim deCryp() As Byte = DecryptCTESemelI(ENC, Encoding.Default.GetString(key), Salt, "SHA1", 2, Encoding.Unicode.GetString(key).Substring(0, 8), 256)
-            ReDim Preserve deCryp(deCryp.Length - 5)
+            Dim deCryp() As Byte = DecryptCTESemelI(ENC, Encoding.Default.GetString(key), Salt, "SHA1", 2, Encoding.Unicode.GetString(key).Substring(0, 16), 256)
+            'Drop the 3 leading and the 2 trailing bytes that ENCRYPT puts around the data
+            Array.Copy(deCryp, 3, deCryp, 0, deCryp.Length - 5)
+            ReDim Preserve deCryp(deCryp.Length - 6)
             IO.File.WriteAllBytes(file, deCryp)
         End Using
     End Sub

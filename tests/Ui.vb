@@ -39,6 +39,26 @@ Friend Module Ui
         Return shown
     End Function
 
+    ''' <summary>
+    ''' Clicks the button and, in the file dialog that it opens, types the file's path and clicks
+    ''' Open; answers the message dialogs that follow as Click does.
+    ''' </summary>
+    Function Click(button As Button, file As String, ParamArray answers() As Boolean) As List(Of String)
+        Dim choose As EventHandler =
+            Sub(sender, e)
+                Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) TypeOf f.AcceptButton Is Button AndAlso f.Controls.OfType(Of ComboBox).Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown))
+                If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                dialog.AcceptButton.PerformClick()
+            End Sub
+        AddHandler Application.Idle, choose
+        Try
+            Return Click(button, answers)
+        Finally
+            RemoveHandler Application.Idle, choose
+        End Try
+    End Function
+
     ''' <summary>Closes every open form, so that the next test starts from a new main window.</summary>
     Sub CloseAll()
         For Each f In Application.OpenForms.Cast(Of Form).ToList
