@@ -40,8 +40,8 @@ Public Class FrmDecrypt
         Else
             If Not txtLocation.Text = Nothing Then
                 If File.Exists(txtLocation.Text) Then
-                    ' The extension match is case-sensitive, so ".TXT" or ".CKEY" is refused.
-                    If Path.GetExtension(txtLocation.Text) = ".txt" Or Path.GetExtension(txtLocation.Text) = ".ckey" Then
+                    ' The extension match ignores case, so ".TXT" or ".CKEY" is accepted too.
+                    If Path.GetExtension(txtLocation.Text).ToLowerInvariant = ".txt" Or Path.GetExtension(txtLocation.Text).ToLowerInvariant = ".ckey" Then
                         Dim reader As New StreamReader(txtLocation.Text)
                         ' The whole file, including any trailing line break, becomes the key and
                         ' counts toward its length.
@@ -191,11 +191,11 @@ Public Class FrmDecrypt
         ' File.Exists is False for an empty path, so an empty box is reported here.
         If File.Exists(txtPath.Text) Then
             If Not txtPath.Text = Nothing Then
-                If Not Path.GetExtension(txtPath.Text) = ".txt" Then
+                If Not Path.GetExtension(txtPath.Text).ToLowerInvariant = ".txt" Then
                     TALTAREN_Crypt.Message("Invalid document format. Please use "".txt"" format.", "TALTAREN Crypt", "error") : Return
                 Else
                     If Not txtSaveAs.Text = Nothing Then
-                        If Not Path.GetExtension(txtSaveAs.Text) = ".txt" Then
+                        If Not Path.GetExtension(txtSaveAs.Text).ToLowerInvariant = ".txt" Then
                             TALTAREN_Crypt.Message("Invalid document format. Please use "".txt"" format.", "TALTAREN Crypt", "error") : Return
                         Else
                             ProgBar.Style = ProgressBarStyle.Marquee

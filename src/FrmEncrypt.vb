@@ -70,7 +70,7 @@ Public Class FrmEncrypt
                 'Check whether the selected file is actually a file.
                 If File.Exists(txtLocation.Text) Then
                     ' Only .txt and .ckey are accepted, matching the filters in btnOpen_Click.
-                    If Path.GetExtension(txtLocation.Text) = ".txt" Or Path.GetExtension(txtLocation.Text) = ".ckey" Then
+                    If Path.GetExtension(txtLocation.Text).ToLowerInvariant = ".txt" Or Path.GetExtension(txtLocation.Text).ToLowerInvariant = ".ckey" Then
                         'File exists. Now lets read and use the file.
                         Dim fileReader As StreamReader = New StreamReader(txtLocation.Text)
                         ' The whole file is the key, so any trailing line break is part of it and
@@ -307,7 +307,7 @@ Public Class FrmEncrypt
                         Else
                             'No location save at My Documents
                             'Set file path we default open upon failure to find any file
-                            Dim File_Loc_Fail As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\TALTAREN" & DateTime.MinValue & ".txt"
+                            Dim File_Loc_Fail As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\TALTAREN" & DateTime.MinValue.ToString("yyyyMMddHHmmss") & ".txt"
                             'Write data to the file
                             Dim fileWriter_Loc_Fail As StreamWriter = New StreamWriter(File_Loc_Fail)
                             ' StreamWriter with only a path overwrites an existing file, and this
@@ -315,7 +315,7 @@ Public Class FrmEncrypt
                             ' replaces the last one.
                             fileWriter_Loc_Fail.Write(EncryptedDataStack)
                             fileWriter_Loc_Fail.Dispose()
-                            Message("Output saved in My Doucuments as TALTAREN" & DateTime.MinValue & ".txt", "TALTAREN Crypt", "info")
+                            Message("Output saved in My Doucuments as TALTAREN" & DateTime.MinValue.ToString("yyyyMMddHHmmss") & ".txt", "TALTAREN Crypt", "info")
                         End If
                     Else ' Both selected Save & replace
                         ' When Replace is checked, SaveLocation is never written; only the
