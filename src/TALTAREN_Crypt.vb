@@ -148,13 +148,13 @@ Module TALTAREN_Crypt
         Next
         'Obtains the Key for the decryption process   
         Dim _Key As Double = 0.1 * _len
-        Dim ll = _len
-        Dim Ascii(_len - 1) As Char, _Number As Integer, _CharT As Char
+        Dim Remaining = _len
+        Dim Ascii(_len - 1) As Char, _Number As Integer
 
         'Decryption Loop
         For I = 0 To _len - 1
-            'Multiply(Unicode character number contained in the array)*ll- tokenkey*Key
-            _Number = _Array(I) * ll - TokenKeys * _Key
+            'Multiply(Unicode character number contained in the array)*Remaining- tokenkey*Key
+            _Number = _Array(I) * Remaining - TokenKeys * _Key
             If InStr(_Number, 2) Or InStr(_Number, "-") Or InStr(_Number, 3) _
             Or InStr(_Number, 4) Or InStr(_Number, 5) Or InStr(_Number, 6) _
             Or InStr(_Number, 7) Or InStr(_Number, 8) Or InStr(_Number, 9) Then
@@ -164,9 +164,8 @@ Module TALTAREN_Crypt
             'Convert the (Result) from binary to decimal
             Dim _bin As Integer = Bin_To_Dec(_Number)
             'Convert unicode character number to character and modify array
-            _CharT = Chr(_bin)
-            Ascii(I) = _CharT
-            ll = ll - 1
+            Ascii(I) = Chr(_bin)
+            Remaining = Remaining - 1
         Next
         'Return deciphered text
         For m = 0 To Ascii.Length - 1
@@ -176,24 +175,23 @@ Module TALTAREN_Crypt
     End Function
     Function Encrypt(Text As String) As String
         Dim _Array() As Char = Text.ToCharArray
-        Dim _num As Integer, _Len As Integer
+        Dim _num As Integer
         Dim Number(Text.Length - 1) As String, Counter As Integer = 0
         Dim _Key As Double = 0.1 * Number.Length
-        Dim _Coded As String, ll As Integer = Number.Length, dd As Integer = Text.Length
+        Dim _Coded As String, Remaining As Integer = Number.Length
 
         'Encryption Loop      
         For Each c As Char In _Array
             'Convert to binary
             _num = Dec_To_Bin(Asc(c))
-            'Add(unicode character number (binary)+ tokenkey*key), divide by ll and(Modulo mark)
-            Number(Counter) = ((_num + TokenKeys * _Key) / ll) & "#"
+            'Add(unicode character number (binary)+ tokenkey*key), divide by Remaining and(Modulo mark)
+            Number(Counter) = ((_num + TokenKeys * _Key) / Remaining) & "#"
             Counter = Counter + 1
             'Value of "Key" substrated in every cycle
-            ll = ll - 1
+            Remaining = Remaining - 1
             If FrmEncrypt.GB_DocEncrypt.Visible = True Then
-                FrmEncrypt.ProgBar.Value = (Counter / dd) * 100
-                _Len = Len(Text)
-                FrmEncrypt.lblProgress.Text = "Encrypting (" & Counter & " of " & _Len & ") Characters"
+                FrmEncrypt.ProgBar.Value = (Counter / Text.Length) * 100
+                FrmEncrypt.lblProgress.Text = "Encrypting (" & Counter & " of " & Text.Length & ") Characters"
             End If
         Next
         For Each Num As String In Number
