@@ -45,7 +45,7 @@ Partial Class FrmDecrypt
         Me.Label1 = New System.Windows.Forms.Label()
         Me.btnCopy = New System.Windows.Forms.Button()
         Me.RTBOutput = New System.Windows.Forms.RichTextBox()
-        Me.btnEncrypt = New System.Windows.Forms.Button()
+        Me.btnDecrypt = New System.Windows.Forms.Button()
         Me.txtText = New System.Windows.Forms.TextBox()
         Me.ChkKey = New System.Windows.Forms.CheckBox()
         Me.GBKey = New System.Windows.Forms.GroupBox()
@@ -269,7 +269,7 @@ Partial Class FrmDecrypt
         Me.GB_TextDecrypt.Controls.Add(Me.Label1)
         Me.GB_TextDecrypt.Controls.Add(Me.btnCopy)
         Me.GB_TextDecrypt.Controls.Add(Me.RTBOutput)
-        Me.GB_TextDecrypt.Controls.Add(Me.btnEncrypt)
+        Me.GB_TextDecrypt.Controls.Add(Me.btnDecrypt)
         Me.GB_TextDecrypt.Controls.Add(Me.txtText)
         Me.GB_TextDecrypt.Location = New System.Drawing.Point(0, 0)
         Me.GB_TextDecrypt.Name = "GB_TextDecrypt"
@@ -308,15 +308,15 @@ Partial Class FrmDecrypt
         Me.RTBOutput.TabIndex = 7
         Me.RTBOutput.Text = ""
         '
-        'btnEncrypt
+        'btnDecrypt
         '
-        Me.btnEncrypt.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnEncrypt.Location = New System.Drawing.Point(6, 45)
-        Me.btnEncrypt.Name = "btnEncrypt"
-        Me.btnEncrypt.Size = New System.Drawing.Size(75, 23)
-        Me.btnEncrypt.TabIndex = 6
-        Me.btnEncrypt.Text = "&Decrypt"
-        Me.btnEncrypt.UseVisualStyleBackColor = True
+        Me.btnDecrypt.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnDecrypt.Location = New System.Drawing.Point(6, 45)
+        Me.btnDecrypt.Name = "btnDecrypt"
+        Me.btnDecrypt.Size = New System.Drawing.Size(75, 23)
+        Me.btnDecrypt.TabIndex = 6
+        Me.btnDecrypt.Text = "&Decrypt"
+        Me.btnDecrypt.UseVisualStyleBackColor = True
         '
         'txtText
         '
@@ -562,7 +562,7 @@ Partial Class FrmDecrypt
     Friend WithEvents GB_TextDecrypt As System.Windows.Forms.GroupBox
     Friend WithEvents btnCopy As System.Windows.Forms.Button
     Friend WithEvents RTBOutput As System.Windows.Forms.RichTextBox
-    Friend WithEvents btnEncrypt As System.Windows.Forms.Button
+    Friend WithEvents btnDecrypt As System.Windows.Forms.Button
     Friend WithEvents txtText As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents GB_DocDecrypt As System.Windows.Forms.GroupBox

@@ -149,7 +149,7 @@ Public Class FrmDecrypt
     ''' <summary>
     ''' UnMask runs on the input before Decrypt.
     ''' </summary>
-    Private Sub btnEncrypt_Click(sender As Object, e As EventArgs) Handles btnEncrypt.Click
+    Private Sub btnDecrypt_Click(sender As Object, e As EventArgs) Handles btnDecrypt.Click
         If Not txtText.Text = Nothing Then
             RTBOutput.Clear()
             RTBOutput.Text = TALTAREN_Crypt.Decrypt(TALTAREN_Crypt.UnMask(txtText.Text))

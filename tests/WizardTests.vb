@@ -62,7 +62,7 @@ Public Class WizardTests
         Dim wizard = OpenDecrypt()
         Assert.Empty(TypeKey(wizard, key, key))
         wizard.txtText.Text = cipher
-        Return Click(wizard.btnEncrypt)
+        Return Click(wizard.btnDecrypt)
     End Function
 
     ''' <summary>Encrypts the document with the Clipboard output and returns the cipher.</summary>
